@@ -1,0 +1,221 @@
+Imports System.Net
+
+
+''' <summary>
+''' IPv4 Address Control Box
+''' </summary>
+Public Class IPBox
+    Inherits System.Windows.Forms.UserControl
+
+    ''' <summary>
+    ''' The four fields in address order; a field's index here is its octet position, used for focus
+    ''' moves and as FieldIndex.
+    ''' </summary>
+    Private ix As New List(Of TextBox)
+
+    Private _IPAddress As String = "192.168.1.1"
+    Private _ValidIP As Boolean = True
+
+    Private _BytesBorders As Boolean = True
+    Private _BytesInterpunction As Boolean = True
+
+    Public Event IPBoxAddressModified(ByVal NewIPAddress As String)
+    Public Event IPBoxFieldModified(ByVal FieldIndex As Byte)
+    Public Event IPBoxKeyEvent As System.Windows.Forms.KeyEventHandler
+    Public Event IPBoxKeyPress As System.Windows.Forms.KeyPressEventHandler
+    Public Event IPBoxKeyUp As System.Windows.Forms.KeyEventHandler
+
+    ''' <summary>
+    ''' Class control instance
+    ''' </summary>
+    Public Sub New()
+        ' This call is required for Windows Form Designer
+        InitializeComponent()
+        ' Add it to IPBox Collection
+        ix.Add(t_a)
+        ' Order must stay a, b, c, d so index 0 to 3 matches the octets left to right.
+        ix.Add(t_b)
+        ix.Add(t_c)
+        ix.Add(t_d)
+    End Sub
+
+    ''' <summary>
+    ''' Indicates that address is valid
+    ''' </summary>
+    Public ReadOnly Property ValidIP() As Boolean
+        Get
+            Return Me._ValidIP
+        End Get
+    End Property
+    ''' <summary>
+    ''' Return value of IPAddress as string
+    ''' </summary>
+    ''' <value>IP Address</value>
+    ''' <returns>IP Address or ERR</returns>
+    Public Property IP_Address() As String
+        Get
+            If _ValidIP Then
+                Return Me._IPAddress
+            End If
+            Return ("ERR")
+        End Get
+        Set(ByVal value As String)
+            ' A successful check also writes the parsed bytes into the fields and raises
+            ' IPBoxAddressModified. A failure clears ValidIP, so the getter returns "ERR" until a
+            ' later check passes. An empty string checks the current fields instead.
+            If IP_Validation(value) Then
+                Me._IPAddress = value
+            Else
+                Throw New System.Exception("Invalid IP Address")
+            End If
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' True if textbox bords are visibles
+    ''' </summary>
+    ''' <value>True or False</value>
+    ''' <returns>True or False</returns>
+    Public Property BytesBorders() As Boolean
+        Get
+            Return _BytesBorders
+        End Get
+        Set(ByVal value As Boolean)
+            If value Then
+                For i As Byte = 0 To 3
+                    ix(i).BorderStyle = BorderStyle.Fixed3D
+                Next
+                _BytesBorders = True
+            Else
+                For i As Byte = 0 To 3
+                    ix(i).BorderStyle = BorderStyle.None
+                Next
+
+                _BytesBorders = False
+            End If
+        End Set
+    End Property
+    ''' <summary>
+    ''' True if point is visible
+    ''' </summary>
+    Public Property BytesInterpunction() As Boolean
+        Get
+            Return _BytesInterpunction
+        End Get
+        Set(ByVal value As Boolean)
+            If value Then
+                Label1.Visible = True
+                Label2.Visible = True
+                Label3.Visible = True
+                _BytesInterpunction = True
+            Else
+                Label1.Visible = False
+                Label2.Visible = False
+                Label3.Visible = False
+                _BytesInterpunction = False
+
+            End If
+
+        End Set
+    End Property
+    Private Sub t_ix_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t_c.KeyUp, t_d.KeyUp, t_b.KeyUp, t_a.KeyUp
+        Dim dix As TextBox = CType(sender, TextBox)
+        Select Case e.KeyValue
+            Case 48 To 57, 96 To 105
+                ' Runs on KeyUp so the typed digit is already in Text; the third digit moves focus
+                ' on, except in the last field.
+                If dix.Text.Length = 3 And ix.IndexOf(dix) < 3 Then
+                    ix.Item(ix.IndexOf(dix) + 1).Select()
+                End If
+        End Select
+        ' Sender is passed as Nothing, so handlers cannot tell which field raised the key event.
+        RaiseEvent IPBoxKeyUp(Nothing, e)
+    End Sub
+
+    Private Sub t_ix_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t_c.KeyDown, t_d.KeyDown, t_b.KeyDown, t_a.KeyDown
+        Dim dix As TextBox = CType(sender, TextBox)
+        Select Case e.KeyValue
+            Case Keys.Back, Keys.Delete
+
+                ' Backspace or Delete in an empty field moves back and is swallowed, so it does
+                ' not also delete from the previous field.
+                If ix.IndexOf(dix) > 0 And dix.Text.Length = 0 Then
+                    ix.Item(ix.IndexOf(dix) - 1).Select()
+                    e.SuppressKeyPress = True
+                End If
+            Case Keys.Decimal, Keys.OemPeriod, Keys.Space
+                ' Move to next textbox
+                If ix.IndexOf(dix) < 3 Then ix.Item(ix.IndexOf(dix) + 1).Select()
+                e.SuppressKeyPress = True
+
+            ' Digits and End, Home and the arrow keys pass through; every other key is swallowed.
+            Case Keys.NumPad0 To Keys.NumPad9, Keys.D0 To Keys.D9, Keys.End To Keys.Down
+            Case Else
+                e.SuppressKeyPress = True
+        End Select
+        RaiseEvent IPBoxKeyEvent(Nothing, e)
+    End Sub
+
+    Private Sub t_ix_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t_c.TextChanged, t_d.TextChanged, t_b.TextChanged, t_a.TextChanged
+        Dim ixs As TextBox = CType(sender, TextBox)
+        ' Val("") is 0 but IsNumeric("") is False, so an empty field is also marked.
+        If Val(sender.text) > 255 Or IsNumeric(ixs.Text) = False Then
+            ixs.BackColor = Color.LightSalmon
+
+        Else
+            ixs.BackColor = Color.White
+        End If
+        RaiseEvent IPBoxFieldModified(ix.IndexOf(CType(sender, TextBox)))
+        ' Validation writes the parsed bytes back into the fields, which can raise TextChanged
+        ' again.
+        Try
+            IP_Validation()
+        Catch
+        End Try
+    End Sub
+
+    Private Sub t_ix_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles t_c.LostFocus, t_d.LostFocus, t_b.LostFocus, t_a.LostFocus
+        Dim ixs As TextBox = CType(sender, TextBox)
+        If ixs.Text.Length = 0 Then
+            ixs.BackColor = Color.LightSalmon
+        Else
+            ixs.BackColor = Color.White
+        End If
+        IP_Validation()
+    End Sub
+    Private Function IP_Validation(Optional ByVal IPA As String = "") As Boolean
+        Dim e As System.Net.IPAddress = Nothing
+        Dim s As String
+        ' Si es String vacio
+        If IPA = "" Then
+            s = ix(0).Text & "." & ix(1).Text & "." & ix(2).Text & "." & ix(3).Text
+        Else
+            s = IPA
+        End If
+
+        If System.Net.IPAddress.TryParse(s, e) Then
+            Me._ValidIP = True
+            Me.ValidIPAMaskSet(s)
+            ' Handlers run before _IPAddress is updated, so reading IP_Address during the event
+            ' returns the previous address; the new one is the argument.
+            RaiseEvent IPBoxAddressModified(s)
+            Me._IPAddress = s
+            Return True
+        Else
+            Me._ValidIP = False
+            Return False
+        End If
+    End Function
+    Private Sub ValidIPAMaskSet(ByVal IPAddress As String)
+
+        Dim bytes() As Byte = New Byte(3) {}
+        bytes = System.Net.IPAddress.Parse(IPAddress).GetAddressBytes()
+        For i As Byte = 0 To 3
+            ix(i).Text = bytes(i)
+        Next
+    End Sub
+
+    Private Sub t_ix_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles t_c.KeyPress, t_d.KeyPress, t_b.KeyPress, t_a.KeyPress
+        RaiseEvent IPBoxKeyPress(Nothing, e)
+    End Sub
+End Class
