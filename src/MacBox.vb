@@ -208,7 +208,7 @@ Public Class MacBox
     End Sub
 
     Private Sub t_ix_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles t_a.KeyPress, _
-        t_b.KeyPress, t_c.KeyPress, t_d.KeyPress
+        t_b.KeyPress, t_c.KeyPress, t_d.KeyPress, t_e.KeyPress, t_f.KeyPress
         RaiseEvent MACBoxKeyPress(Nothing, e)
     End Sub
 End Class
