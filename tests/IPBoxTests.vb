@@ -118,19 +118,4 @@ Public Class IPBoxTests
 
         Assert.Equal(Enumerable.Repeat({"down D9 True", "press 9 True", "up D9 True"}, 4).SelectMany(Function(keys) keys), seen)
     End Sub
-
-    <Fact>
-    Public Sub BordersAndDotsCanBeHidden()
-        Dim dots = box.Controls.OfType(Of Label)()
-
-        box.BytesBorders = False
-        box.BytesInterpunction = False
-        Assert.All(fields, Sub(f) Assert.Equal(BorderStyle.None, f.BorderStyle))
-        Assert.All(dots, Sub(dot) Assert.False(dot.Visible))
-
-        box.BytesBorders = True
-        box.BytesInterpunction = True
-        Assert.All(fields, Sub(f) Assert.Equal(BorderStyle.Fixed3D, f.BorderStyle))
-        Assert.Equal(3, dots.Count(Function(dot) dot.Visible))
-    End Sub
 End Class

@@ -88,19 +88,4 @@ Public Class MacBoxTests
 
         Assert.Equal(Enumerable.Repeat({"down C True", "press C True", "up C True"}, 6).SelectMany(Function(keys) keys), seen)
     End Sub
-
-    <Fact>
-    Public Sub BordersAndColonsCanBeHidden()
-        Dim colons = box.Controls.OfType(Of Label)()
-
-        box.BytesBorders = False
-        box.BytesInterpunction = False
-        Assert.All(fields, Sub(f) Assert.Equal(BorderStyle.None, f.BorderStyle))
-        Assert.All(colons, Sub(colon) Assert.False(colon.Visible))
-
-        box.BytesBorders = True
-        box.BytesInterpunction = True
-        Assert.All(fields, Sub(f) Assert.Equal(BorderStyle.Fixed3D, f.BorderStyle))
-        Assert.Equal(5, colons.Count(Function(colon) colon.Visible))
-    End Sub
 End Class

@@ -48,6 +48,22 @@ Public MustInherit Class HostedBox(Of T As {UserControl, New})
         End Get
     End Property
 
+    <Fact>
+    Public Sub BordersAndInterpunctionCanBeHidden()
+        Dim control As Object = box
+        Dim marks = box.Controls.OfType(Of Label)()
+
+        control.BytesBorders = False
+        control.BytesInterpunction = False
+        Assert.All(fields, Sub(f) Assert.Equal(BorderStyle.None, f.BorderStyle))
+        Assert.All(marks, Sub(mark) Assert.False(mark.Visible))
+
+        control.BytesBorders = True
+        control.BytesInterpunction = True
+        Assert.All(fields, Sub(f) Assert.Equal(BorderStyle.Fixed3D, f.BorderStyle))
+        Assert.Equal(fields.Length - 1, marks.Count(Function(mark) mark.Visible))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         host.Dispose()
     End Sub
