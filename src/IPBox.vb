@@ -15,6 +15,7 @@ Public Class IPBox
 
     Private _IPAddress As String = "192.168.1.1"
     Private _ValidIP As Boolean = True
+    Private _WritingFields As Boolean
 
     Private _BytesBorders As Boolean = True
     Private _BytesInterpunction As Boolean = True
@@ -60,14 +61,10 @@ Public Class IPBox
             Return ("ERR")
         End Get
         Set(ByVal value As String)
-            ' A successful check also writes the parsed bytes into the fields and raises
-            ' IPBoxAddressModified. A failure clears ValidIP, so the getter returns "ERR" until a
-            ' later check passes. An empty string checks the current fields instead.
-            If IP_Validation(value) Then
-                Me._IPAddress = value
-            Else
-                Throw New System.Exception("Invalid IP Address")
-            End If
+            ' A successful check stores the address in its dotted form, writes its bytes into the
+            ' fields and raises IPBoxAddressModified. A failure clears ValidIP, so the getter returns
+            ' "ERR" until a later check passes. An empty string checks the current fields instead.
+            If Not IP_Validation(value) Then Throw New System.Exception("Invalid IP Address")
         End Set
     End Property
 
@@ -166,10 +163,10 @@ Public Class IPBox
             ixs.BackColor = Color.White
         End If
         RaiseEvent IPBoxFieldModified(ix.IndexOf(CType(sender, TextBox)))
-        ' Validation writes the parsed bytes back into the fields, which can raise TextChanged
+        ' Validation writes the parsed bytes back into the fields; those writes are not checked
         ' again.
         Try
-            IP_Validation()
+            If Not _WritingFields Then IP_Validation()
         Catch
         End Try
     End Sub
@@ -193,7 +190,8 @@ Public Class IPBox
             s = IPA
         End If
 
-        If System.Net.IPAddress.TryParse(s, e) Then
+        If System.Net.IPAddress.TryParse(s, e) AndAlso e.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
+            s = e.ToString()
             Me._ValidIP = True
             Me.ValidIPAMaskSet(s)
             ' Handlers run before _IPAddress is updated, so reading IP_Address during the event
@@ -210,9 +208,14 @@ Public Class IPBox
 
         Dim bytes() As Byte = New Byte(3) {}
         bytes = System.Net.IPAddress.Parse(IPAddress).GetAddressBytes()
+        _WritingFields = True
         For i As Byte = 0 To 3
-            ix(i).Text = bytes(i)
+            If ix(i).Text <> bytes(i).ToString Then
+                ix(i).Text = bytes(i)
+                ix(i).SelectionStart = ix(i).TextLength
+            End If
         Next
+        _WritingFields = False
     End Sub
 
     Private Sub t_ix_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles t_c.KeyPress, t_d.KeyPress, t_b.KeyPress, t_a.KeyPress

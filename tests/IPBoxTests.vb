@@ -17,8 +17,11 @@ Public Class IPBoxTests
         box.IP_Address = "10.0.0.5"
 
         Assert.Equal({"10", "0", "0", "5"}, fields.Select(Function(f) f.Text))
-        Assert.Equal("10.0.0.5", addresses.Last())
+        Assert.Equal({"10.0.0.5"}, addresses)
         Assert.True(box.ValidIP)
+        Assert.Equal("10.0.0.5", box.IP_Address)
+
+        box.IP_Address = ""
         Assert.Equal("10.0.0.5", box.IP_Address)
     End Sub
 
@@ -56,6 +59,10 @@ Public Class IPBoxTests
         Assert.True(box.ValidIP)
         Assert.Equal("172.16.0.254", box.IP_Address)
         Assert.Equal("172.16.0.254", addresses.Last())
+
+        fields(3).Text = ""
+        Type(fields(3), "010")
+        Assert.Equal("172.16.0.10", box.IP_Address)
     End Sub
 
     <Fact>
