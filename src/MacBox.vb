@@ -18,6 +18,7 @@ Public Class MacBox
     Dim _MACAddress As String = "00:1c:a2:bc:06:84"
 
     Dim _ValidMAC As Boolean = True
+    Dim _WritingFields As Boolean
     Dim _BytesBorders As Boolean = True
     Dim _BytesInterpunction As Boolean = True
 #End Region
@@ -37,7 +38,6 @@ Public Class MacBox
         End Get
         Set(ByVal value As String)
             If Not MAC_Validation(value) Then Throw New Exception("debug Invalid MAC Address")
-            _MACAddress = value
         End Set
     End Property
     Public Property BytesBorders() As Boolean
@@ -140,7 +140,7 @@ Public Class MacBox
     Private Sub t_ix_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t_a.TextChanged, t_b.TextChanged, t_c.TextChanged, t_d.TextChanged, _
         t_e.TextChanged, t_f.TextChanged
         Dim calledby As TextBox = DirectCast(sender, TextBox)
-        If Val(sender.text) > 255 Then
+        If Val("&H" & sender.text) > 255 Then
             calledby.BackColor = Drawing.Color.LightSalmon
         Else
             calledby.BackColor = Color.White
@@ -150,7 +150,7 @@ Public Class MacBox
 
         ' Any exception thrown by a host handler of MACBoxAddressModified is swallowed here.
         Try
-            MAC_Validation()
+            If Not _WritingFields Then MAC_Validation()
         Catch
         End Try
     End Sub
@@ -177,10 +177,11 @@ Public Class MacBox
         End If
 
         Dim mac_bytes(5) As String
-        ' Fewer than six parts, an empty part or a non-hex part throws inside the loop and marks
-        ' the address invalid. For example, "00:1C:A2:BC:06:84" parses to bytes 0x00 through 0x84.
+        ' More than six parts is invalid; fewer, an empty part or a non-hex part throws inside the
+        ' loop and marks the address invalid. For example, "00:1C:A2:BC:06:84" parses to bytes 0x00
+        ' through 0x84.
         mac_bytes = result.ToUpper.Split(CChar(":"))
-        Dim Validation As Boolean = True
+        Dim Validation As Boolean = (mac_bytes.Length = 6)
         Try
             For i As Byte = 0 To 5
                 System.Convert.ToByte(mac_bytes(i), 16)
@@ -202,9 +203,11 @@ Public Class MacBox
     End Function
     Private Sub ValidMACMaskSet(ByVal MACAddress As String)
         Dim MACParts() As String = MACAddress.Split(CChar(":"))
+        _WritingFields = True
         For j As Byte = 0 To 5
             ix(j).Text = MACParts(j)
         Next
+        _WritingFields = False
     End Sub
 
     Private Sub t_ix_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles t_a.KeyPress, _

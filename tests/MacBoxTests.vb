@@ -15,8 +15,11 @@ Public Class MacBoxTests
         box.MAC_Address = "00:1c:a2:bc:06:84"
 
         Assert.Equal({"00", "1C", "A2", "BC", "06", "84"}, fields.Select(Function(f) f.Text.ToUpper()))
-        Assert.Equal("00:1c:a2:bc:06:84", addresses.Last())
+        Assert.Equal({"00:1c:a2:bc:06:84"}, addresses)
         Assert.True(box.ValidMAC)
+        Assert.Equal("00:1C:A2:BC:06:84", box.MAC_Address)
+
+        box.MAC_Address = ""
         Assert.Equal("00:1C:A2:BC:06:84", box.MAC_Address)
     End Sub
 
