@@ -118,7 +118,7 @@ Public Class IPBox
     Private Sub t_ix_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t_c.KeyUp, t_d.KeyUp, t_b.KeyUp, t_a.KeyUp
         Dim dix As TextBox = CType(sender, TextBox)
         Select Case e.KeyValue
-            Case 48 To 57, 96 To 105
+            Case Keys.D0 To Keys.D9, Keys.NumPad0 To Keys.NumPad9
                 ' Runs on KeyUp so the typed digit is already in Text; the third digit moves focus
                 ' on, except in the last field.
                 If dix.Text.Length = 3 And ix.IndexOf(dix) < 3 Then

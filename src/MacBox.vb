@@ -99,10 +99,9 @@ Public Class MacBox
     Private Sub t_ix_keyup(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t_a.KeyUp, _
         t_b.KeyUp, t_c.KeyUp, t_d.KeyUp, t_e.KeyUp, t_f.KeyUp
         Dim calledby As TextBox = DirectCast(sender, TextBox)
-        ' 48–57 are digits, 65–70 are A–F and 96–105 are keypad digits. A second character in any
-        ' field but the last moves focus to the next field.
+        ' A second character in any field but the last moves focus to the next field.
         Select Case e.KeyValue
-            Case 48 To 57, 65 To 70, 96 To 105
+            Case Keys.D0 To Keys.D9, Keys.A To Keys.F, Keys.NumPad0 To Keys.NumPad9
                 If calledby.Text.Length = 2 And ix.IndexOf(calledby) < 5 Then ix(ix.IndexOf(calledby) + 1).Select()
             Case Else
         End Select
@@ -116,18 +115,18 @@ Public Class MacBox
 
         Dim calledby As TextBox = DirectCast(sender, TextBox)
         Select Case e.KeyValue
-            Case 8, 46 'backspace, del
+            Case Keys.Back, Keys.Delete
                 ' Backspace or Delete in an empty field jumps back one field. The key is
                 ' suppressed so it does not also erase a character there.
                 If ix.IndexOf(calledby) > 0 And calledby.Text.Length = 0 Then ix(ix.IndexOf(calledby) - 1).Select() : e.SuppressKeyPress = True
-            Case 110, 190, 32 'next field : space dot
+            Case Keys.Decimal, Keys.OemPeriod, Keys.Space 'next field
                 If ix.IndexOf(calledby) < 5 Then ix(ix.IndexOf(calledby) + 1).Select()
                 e.SuppressKeyPress = True
             Case Else
                 Select Case e.KeyValue
-                    ' Only digits, keypad digits, A–F and codes 35–40 (Home, End, arrows) get
-                    ' through; every other key is suppressed.
-                    Case 96 To 105, 48 To 57, 35 To 40, 65 To 70
+                    ' Only digits, keypad digits, A–F, Home, End and the arrows get through; every
+                    ' other key is suppressed.
+                    Case Keys.NumPad0 To Keys.NumPad9, Keys.D0 To Keys.D9, Keys.End To Keys.Down, Keys.A To Keys.F
                     Case Else
                         e.SuppressKeyPress = True
                 End Select
