@@ -156,13 +156,13 @@ Public Class IPBox
     Private Sub t_ix_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t_c.TextChanged, t_d.TextChanged, t_b.TextChanged, t_a.TextChanged
         Dim ixs As TextBox = CType(sender, TextBox)
         ' Val("") is 0 but IsNumeric("") is False, so an empty field is also marked.
-        If Val(sender.text) > 255 Or IsNumeric(ixs.Text) = False Then
+        If Val(ixs.Text) > 255 Or IsNumeric(ixs.Text) = False Then
             ixs.BackColor = Color.LightSalmon
 
         Else
             ixs.BackColor = Color.White
         End If
-        RaiseEvent IPBoxFieldModified(ix.IndexOf(CType(sender, TextBox)))
+        RaiseEvent IPBoxFieldModified(ix.IndexOf(ixs))
         ' Validation writes the parsed bytes back into the fields; those writes are not checked
         ' again.
         Try
@@ -206,8 +206,7 @@ Public Class IPBox
     End Function
     Private Sub ValidIPAMaskSet(ByVal IPAddress As String)
 
-        Dim bytes() As Byte = New Byte(3) {}
-        bytes = System.Net.IPAddress.Parse(IPAddress).GetAddressBytes()
+        Dim bytes() As Byte = System.Net.IPAddress.Parse(IPAddress).GetAddressBytes()
         _WritingFields = True
         For i As Byte = 0 To 3
             If ix(i).Text <> bytes(i).ToString Then

@@ -139,13 +139,13 @@ Public Class MacBox
     Private Sub t_ix_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t_a.TextChanged, t_b.TextChanged, t_c.TextChanged, t_d.TextChanged, _
         t_e.TextChanged, t_f.TextChanged
         Dim calledby As TextBox = DirectCast(sender, TextBox)
-        If Val("&H" & sender.text) > 255 Then
+        If Val("&H" & calledby.Text) > 255 Then
             calledby.BackColor = Drawing.Color.LightSalmon
         Else
             calledby.BackColor = Color.White
         End If
 
-        RaiseEvent MACBoxFieldModified(CByte(ix.IndexOf(DirectCast(sender, TextBox))))
+        RaiseEvent MACBoxFieldModified(ix.IndexOf(calledby))
 
         ' Any exception thrown by a host handler of MACBoxAddressModified is swallowed here.
         Try
@@ -175,11 +175,10 @@ Public Class MacBox
             result = MAC
         End If
 
-        Dim mac_bytes(5) As String
         ' More than six parts is invalid; fewer, an empty part or a non-hex part throws inside the
         ' loop and marks the address invalid. For example, "00:1C:A2:BC:06:84" parses to bytes 0x00
         ' through 0x84.
-        mac_bytes = result.ToUpper.Split(CChar(":"))
+        Dim mac_bytes() As String = result.ToUpper.Split(":"c)
         Dim Validation As Boolean = (mac_bytes.Length = 6)
         Try
             For i As Byte = 0 To 5
@@ -201,7 +200,7 @@ Public Class MacBox
         End If
     End Function
     Private Sub ValidMACMaskSet(ByVal MACAddress As String)
-        Dim MACParts() As String = MACAddress.Split(CChar(":"))
+        Dim MACParts() As String = MACAddress.Split(":"c)
         _WritingFields = True
         For j As Byte = 0 To 5
             ix(j).Text = MACParts(j)
