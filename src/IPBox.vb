@@ -11,7 +11,7 @@ Public Class IPBox
     ''' The four fields in address order; a field's index here is its octet position, used for focus
     ''' moves and as FieldIndex.
     ''' </summary>
-    Private ix As New List(Of TextBox)
+    Private fields As New List(Of TextBox)
 
     Private _IPAddress As String = "192.168.1.1"
     Private _ValidIP As Boolean = True
@@ -33,11 +33,11 @@ Public Class IPBox
         ' This call is required for Windows Form Designer
         InitializeComponent()
         ' Add it to IPBox Collection
-        ix.Add(t_a)
+        fields.Add(t_a)
         ' Order must stay a, b, c, d so index 0 to 3 matches the octets left to right.
-        ix.Add(t_b)
-        ix.Add(t_c)
-        ix.Add(t_d)
+        fields.Add(t_b)
+        fields.Add(t_c)
+        fields.Add(t_d)
     End Sub
 
     ''' <summary>
@@ -80,12 +80,12 @@ Public Class IPBox
         Set(ByVal value As Boolean)
             If value Then
                 For i As Byte = 0 To 3
-                    ix(i).BorderStyle = BorderStyle.Fixed3D
+                    fields(i).BorderStyle = BorderStyle.Fixed3D
                 Next
                 _BytesBorders = True
             Else
                 For i As Byte = 0 To 3
-                    ix(i).BorderStyle = BorderStyle.None
+                    fields(i).BorderStyle = BorderStyle.None
                 Next
 
                 _BytesBorders = False
@@ -116,13 +116,13 @@ Public Class IPBox
         End Set
     End Property
     Private Sub t_ix_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t_c.KeyUp, t_d.KeyUp, t_b.KeyUp, t_a.KeyUp
-        Dim dix As TextBox = CType(sender, TextBox)
+        Dim field As TextBox = CType(sender, TextBox)
         Select Case e.KeyValue
             Case Keys.D0 To Keys.D9, Keys.NumPad0 To Keys.NumPad9
                 ' Runs on KeyUp so the typed digit is already in Text; the third digit moves focus
                 ' on, except in the last field.
-                If dix.Text.Length = 3 And ix.IndexOf(dix) < 3 Then
-                    ix.Item(ix.IndexOf(dix) + 1).Select()
+                If field.Text.Length = 3 And fields.IndexOf(field) < 3 Then
+                    fields.Item(fields.IndexOf(field) + 1).Select()
                 End If
         End Select
         ' Sender is passed as Nothing, so handlers cannot tell which field raised the key event.
@@ -130,19 +130,19 @@ Public Class IPBox
     End Sub
 
     Private Sub t_ix_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t_c.KeyDown, t_d.KeyDown, t_b.KeyDown, t_a.KeyDown
-        Dim dix As TextBox = CType(sender, TextBox)
+        Dim field As TextBox = CType(sender, TextBox)
         Select Case e.KeyValue
             Case Keys.Back, Keys.Delete
 
                 ' Backspace or Delete in an empty field moves back and is swallowed, so it does
                 ' not also delete from the previous field.
-                If ix.IndexOf(dix) > 0 And dix.Text.Length = 0 Then
-                    ix.Item(ix.IndexOf(dix) - 1).Select()
+                If fields.IndexOf(field) > 0 And field.Text.Length = 0 Then
+                    fields.Item(fields.IndexOf(field) - 1).Select()
                     e.SuppressKeyPress = True
                 End If
             Case Keys.Decimal, Keys.OemPeriod, Keys.Space
                 ' Move to next textbox
-                If ix.IndexOf(dix) < 3 Then ix.Item(ix.IndexOf(dix) + 1).Select()
+                If fields.IndexOf(field) < 3 Then fields.Item(fields.IndexOf(field) + 1).Select()
                 e.SuppressKeyPress = True
 
             ' Digits and End, Home and the arrow keys pass through; every other key is swallowed.
@@ -154,15 +154,15 @@ Public Class IPBox
     End Sub
 
     Private Sub t_ix_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t_c.TextChanged, t_d.TextChanged, t_b.TextChanged, t_a.TextChanged
-        Dim ixs As TextBox = CType(sender, TextBox)
+        Dim field As TextBox = CType(sender, TextBox)
         ' Val("") is 0 but IsNumeric("") is False, so an empty field is also marked.
-        If Val(ixs.Text) > 255 Or IsNumeric(ixs.Text) = False Then
-            ixs.BackColor = Color.LightSalmon
+        If Val(field.Text) > 255 Or IsNumeric(field.Text) = False Then
+            field.BackColor = Color.LightSalmon
 
         Else
-            ixs.BackColor = Color.White
+            field.BackColor = Color.White
         End If
-        RaiseEvent IPBoxFieldModified(ix.IndexOf(ixs))
+        RaiseEvent IPBoxFieldModified(fields.IndexOf(field))
         ' Validation writes the parsed bytes back into the fields; those writes are not checked
         ' again.
         Try
@@ -172,26 +172,26 @@ Public Class IPBox
     End Sub
 
     Private Sub t_ix_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles t_c.LostFocus, t_d.LostFocus, t_b.LostFocus, t_a.LostFocus
-        Dim ixs As TextBox = CType(sender, TextBox)
-        If ixs.Text.Length = 0 Then
-            ixs.BackColor = Color.LightSalmon
+        Dim field As TextBox = CType(sender, TextBox)
+        If field.Text.Length = 0 Then
+            field.BackColor = Color.LightSalmon
         Else
-            ixs.BackColor = Color.White
+            field.BackColor = Color.White
         End If
         IP_Validation()
     End Sub
     Private Function IP_Validation(Optional ByVal IPA As String = "") As Boolean
-        Dim e As System.Net.IPAddress = Nothing
+        Dim address As System.Net.IPAddress = Nothing
         Dim s As String
         ' Si es String vacio
         If IPA = "" Then
-            s = ix(0).Text & "." & ix(1).Text & "." & ix(2).Text & "." & ix(3).Text
+            s = fields(0).Text & "." & fields(1).Text & "." & fields(2).Text & "." & fields(3).Text
         Else
             s = IPA
         End If
 
-        If System.Net.IPAddress.TryParse(s, e) AndAlso e.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
-            s = e.ToString()
+        If System.Net.IPAddress.TryParse(s, address) AndAlso address.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
+            s = address.ToString()
             Me._ValidIP = True
             Me.ValidIPAMaskSet(s)
             ' Handlers run before _IPAddress is updated, so reading IP_Address during the event
@@ -209,9 +209,9 @@ Public Class IPBox
         Dim bytes() As Byte = System.Net.IPAddress.Parse(IPAddress).GetAddressBytes()
         _WritingFields = True
         For i As Byte = 0 To 3
-            If ix(i).Text <> bytes(i).ToString Then
-                ix(i).Text = bytes(i)
-                ix(i).SelectionStart = ix(i).TextLength
+            If fields(i).Text <> bytes(i).ToString Then
+                fields(i).Text = bytes(i)
+                fields(i).SelectionStart = fields(i).TextLength
             End If
         Next
         _WritingFields = False

@@ -12,7 +12,7 @@ Public Class MacBox
     ''' Field order t_a..t_f fixes each field's index 0–5; navigation, the field-modified index and
     ''' address assembly all depend on it.
     ''' </summary>
-    Dim ix As New List(Of TextBox)
+    Dim fields As New List(Of TextBox)
 #End Region
 #Region "Variables"
     Dim _MACAddress As String = "00:1c:a2:bc:06:84"
@@ -45,15 +45,15 @@ Public Class MacBox
             Return _BytesBorders
         End Get
         Set(ByVal value As Boolean)
-            ' Needs the six boxes already in ix, so it only works after the constructor has run.
+            ' Needs the six boxes already in fields, so it only works after the constructor has run.
             If value Then
                 For Xt As Byte = 0 To 5
-                    ix(Xt).BorderStyle = BorderStyle.Fixed3D
+                    fields(Xt).BorderStyle = BorderStyle.Fixed3D
                 Next
                 _BytesBorders = True
             Else
                 For Xt As Byte = 0 To 5
-                    ix(Xt).BorderStyle = BorderStyle.None
+                    fields(Xt).BorderStyle = BorderStyle.None
                 Next
                 _BytesBorders = False
             End If
@@ -87,12 +87,12 @@ Public Class MacBox
         ' This call is required by the designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
-        ix.Add(t_a)
-        ix.Add(t_b)
-        ix.Add(t_c)
-        ix.Add(t_d)
-        ix.Add(t_e)
-        ix.Add(t_f)
+        fields.Add(t_a)
+        fields.Add(t_b)
+        fields.Add(t_c)
+        fields.Add(t_d)
+        fields.Add(t_e)
+        fields.Add(t_f)
     End Sub
 #End Region
 
@@ -102,7 +102,7 @@ Public Class MacBox
         ' A second character in any field but the last moves focus to the next field.
         Select Case e.KeyValue
             Case Keys.D0 To Keys.D9, Keys.A To Keys.F, Keys.NumPad0 To Keys.NumPad9
-                If calledby.Text.Length = 2 And ix.IndexOf(calledby) < 5 Then ix(ix.IndexOf(calledby) + 1).Select()
+                If calledby.Text.Length = 2 And fields.IndexOf(calledby) < 5 Then fields(fields.IndexOf(calledby) + 1).Select()
             Case Else
         End Select
 
@@ -118,9 +118,9 @@ Public Class MacBox
             Case Keys.Back, Keys.Delete
                 ' Backspace or Delete in an empty field jumps back one field. The key is
                 ' suppressed so it does not also erase a character there.
-                If ix.IndexOf(calledby) > 0 And calledby.Text.Length = 0 Then ix(ix.IndexOf(calledby) - 1).Select() : e.SuppressKeyPress = True
+                If fields.IndexOf(calledby) > 0 And calledby.Text.Length = 0 Then fields(fields.IndexOf(calledby) - 1).Select() : e.SuppressKeyPress = True
             Case Keys.Decimal, Keys.OemPeriod, Keys.Space 'next field
-                If ix.IndexOf(calledby) < 5 Then ix(ix.IndexOf(calledby) + 1).Select()
+                If fields.IndexOf(calledby) < 5 Then fields(fields.IndexOf(calledby) + 1).Select()
                 e.SuppressKeyPress = True
             Case Else
                 Select Case e.KeyValue
@@ -145,7 +145,7 @@ Public Class MacBox
             calledby.BackColor = Color.White
         End If
 
-        RaiseEvent MACBoxFieldModified(ix.IndexOf(calledby))
+        RaiseEvent MACBoxFieldModified(fields.IndexOf(calledby))
 
         ' Any exception thrown by a host handler of MACBoxAddressModified is swallowed here.
         Try
@@ -170,7 +170,7 @@ Public Class MacBox
     Private Function MAC_Validation(Optional MAC As String = "") As Boolean
         Dim result As String
         If MAC = "" Then
-            result = ix(0).Text & ":" & ix(1).Text & ":" & ix(2).Text & ":" & ix(3).Text & ":" & ix(4).Text & ":" & ix(5).Text
+            result = fields(0).Text & ":" & fields(1).Text & ":" & fields(2).Text & ":" & fields(3).Text & ":" & fields(4).Text & ":" & fields(5).Text
         Else
             result = MAC
         End If
@@ -203,7 +203,7 @@ Public Class MacBox
         Dim MACParts() As String = MACAddress.Split(":"c)
         _WritingFields = True
         For j As Byte = 0 To 5
-            ix(j).Text = MACParts(j)
+            fields(j).Text = MACParts(j)
         Next
         _WritingFields = False
     End Sub
